@@ -36,9 +36,8 @@ Public Class see_comments
                 show_history()
             Else
                 If MsgBox("Data is encrypted and stored and so a password has to be set first, Set password?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    ' The comment is not saved after setting the password; Save must be pressed
-                    ' again.
                     Form1.set_pass()
+                    Button2_Click(sender, e)
                 Else
                     MsgBox("Data not saved")
                 End If
