@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Reflection
-Imports Team2Manage
 
 Public Class CommentsTests
     Private ReadOnly main As Form1 = Team2Manage.My.MyProject.Forms.Form1
@@ -49,7 +48,6 @@ Public Class CommentsTests
             Assert.Equal("works well" & vbNewLine & vbNewLine, window.TextBox1.Text)
             Click(window.LinkLabel1)
             Assert.EndsWith(": works well" & vbNewLine & vbNewLine, window.TextBox1.Text)
-            Assert.NotEqual("works well" & vbNewLine & vbNewLine, window.TextBox1.Text)
         End Using
     End Sub
 
