@@ -19,7 +19,7 @@ Public Class Form1
     End Sub
 
     Public Sub md(ByVal path As String)
-        If Not Directory.Exists(path) Then Directory.CreateDirectory(path)
+        Directory.CreateDirectory(path)
     End Sub
 
     Public Sub set_pass()
