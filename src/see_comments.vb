@@ -11,7 +11,7 @@ Public Class see_comments
         show_history()
         ' Drops the trailing separator of subdir, e.g. "team1/" becomes "team1"; an empty subdir
         ' throws here.
-        Me.Text = "Comments for " + Form1.subdir.ToString.Substring(0, Len(Form1.subdir.ToString) - 1)
+        Me.Text = "Comments for " + Form1.subdir.Substring(0, Len(Form1.subdir) - 1)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -83,7 +83,7 @@ Public Class see_comments
         ' tmpA1.txt) lets Process.Start open it with the .txt handler.
         WriteFile = WriteFile.Substring(0, InStrRev(WriteFile, ".") - 1) & ".txt"
         Dim sw As StreamWriter = New StreamWriter(WriteFile)
-        sw.WriteLine("Comments for " & Form1.subdir.ToString.Substring(0, Len(Form1.subdir.ToString) - 1) & " as of " & Now.ToString("yyyy-MM-dd"))
+        sw.WriteLine("Comments for " & Form1.subdir.Substring(0, Len(Form1.subdir) - 1) & " as of " & Now.ToString("yyyy-MM-dd"))
         sw.WriteLine()
         sw.Write(TextBox1.Text)
         sw.Close()
